@@ -137,7 +137,7 @@ Public Class frmSearch
 
         ' The saved position is used only when it is positive. StartPosition must be Manual, or
         ' Location is ignored.
-        If My.Settings.MainFormPositionTop > 0 And My.Settings.MainFormPositionLeft Then
+        If My.Settings.MainFormPositionTop > 0 And My.Settings.MainFormPositionLeft > 0 Then
 
 
             Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
