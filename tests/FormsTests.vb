@@ -63,4 +63,11 @@ Public Class FormsTests
         Assert.That(title, [Is].EqualTo("О программе"))
     End Sub
 
+    <Test>
+    Public Sub HelpFileIsBuiltBesideTheExecutable()
+        Dim helpFile As String = New frmSearch().SCCM_HelpProvider.HelpNamespace.Replace("\", "/")
+        Assert.That(IO.Path.GetDirectoryName(helpFile), [Is].EqualTo(IO.Path.GetDirectoryName(GetType(frmSearch).Assembly.Location)))
+        Assert.That(IO.File.Exists(helpFile), [Is].True)
+    End Sub
+
 End Class
