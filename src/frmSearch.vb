@@ -116,7 +116,8 @@ Public Class frmSearch
         Catch
             MessageBox.Show("Ошибка на этапе при попытке поиска " + Err.Description, "Ошибка", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
-
+        Finally
+            conn.Close()
         End Try
 
     End Sub

@@ -40,6 +40,11 @@ Public Class SearchTests
         Assert.That(Column(form, 0), [Is].EqualTo({"PC-ACC-01", "PC-ACC-02"}))
         Assert.That(Column(form, 4), [Is].EqualTo({"Бухгалтерия", "Accounting"}))
         form.Close()
+
+        ' The search gave its connection back to the pool, so clearing the pool leaves none open.
+        SqlClient.SqlConnection.ClearAllPools()
+        Assert.That(Net.NetworkInformation.IPGlobalProperties.GetIPGlobalProperties().GetActiveTcpConnections().Count(
+                    Function(c) c.RemoteEndPoint.Port = 1433 AndAlso c.State = Net.NetworkInformation.TcpState.Established), [Is].EqualTo(0))
     End Sub
 
     <Test>
