@@ -16,6 +16,7 @@ Public Class frmSearch
         frmSettings.SCCM_HelpProvider.HelpNamespace = SCCM_HelpProvider.HelpNamespace
 
         frmSettings.ShowDialog(Me)
+        frmSettings.Dispose()
 
     End Sub
 
@@ -335,6 +336,7 @@ Public Class frmSearch
         Dim frmAbout As New frmAbout()
 
         frmAbout.ShowDialog(Me)
+        frmAbout.Dispose()
 
     End Sub
 
