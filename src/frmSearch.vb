@@ -348,9 +348,11 @@ Public Class frmSearch
     End Sub
 
     ''' <summary>
-    ''' These values are read back in New to restore the window's position and size.
+    ''' These values are read back in New to restore the window's position and size. A minimized
+    ''' window keeps the values saved before.
     ''' </summary>
     Private Sub frmSearch_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If Me.WindowState = FormWindowState.Minimized Then Exit Sub
         My.Settings.MainFormPositionLeft = Me.Location.X
         My.Settings.MainFormPositionTop = Me.Location.Y
         My.Settings.MainFormWidth = Me.Width
