@@ -27,9 +27,9 @@ Partial Class frmSearch
         Me.rbUser_search = New System.Windows.Forms.RadioButton()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.tsmiSettings = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ОПрограммеToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.СправкаToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ПомошьToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ОПрограммеToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ОПрограммеToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.rbPC_user_search = New System.Windows.Forms.RadioButton()
         Me.txtSearchValue = New System.Windows.Forms.TextBox()
@@ -59,7 +59,7 @@ Partial Class frmSearch
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiSettings, Me.ОПрограммеToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiSettings, Me.СправкаToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(347, 24)
@@ -73,12 +73,12 @@ Partial Class frmSearch
         Me.tsmiSettings.Size = New System.Drawing.Size(95, 20)
         Me.tsmiSettings.Text = "Настройки"
         '
-        'ОПрограммеToolStripMenuItem
+        'СправкаToolStripMenuItem
         '
-        Me.ОПрограммеToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ПомошьToolStripMenuItem, Me.ОПрограммеToolStripMenuItem1})
-        Me.ОПрограммеToolStripMenuItem.Name = "ОПрограммеToolStripMenuItem"
-        Me.ОПрограммеToolStripMenuItem.Size = New System.Drawing.Size(65, 20)
-        Me.ОПрограммеToolStripMenuItem.Text = "Справка"
+        Me.СправкаToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ПомошьToolStripMenuItem, Me.ОПрограммеToolStripMenuItem})
+        Me.СправкаToolStripMenuItem.Name = "СправкаToolStripMenuItem"
+        Me.СправкаToolStripMenuItem.Size = New System.Drawing.Size(65, 20)
+        Me.СправкаToolStripMenuItem.Text = "Справка"
         '
         'ПомошьToolStripMenuItem
         '
@@ -87,11 +87,11 @@ Partial Class frmSearch
         Me.ПомошьToolStripMenuItem.Size = New System.Drawing.Size(149, 22)
         Me.ПомошьToolStripMenuItem.Text = "Помощь"
         '
-        'ОПрограммеToolStripMenuItem1
+        'ОПрограммеToolStripMenuItem
         '
-        Me.ОПрограммеToolStripMenuItem1.Name = "ОПрограммеToolStripMenuItem1"
-        Me.ОПрограммеToolStripMenuItem1.Size = New System.Drawing.Size(149, 22)
-        Me.ОПрограммеToolStripMenuItem1.Text = "О программе"
+        Me.ОПрограммеToolStripMenuItem.Name = "ОПрограммеToolStripMenuItem"
+        Me.ОПрограммеToolStripMenuItem.Size = New System.Drawing.Size(149, 22)
+        Me.ОПрограммеToolStripMenuItem.Text = "О программе"
         '
         'GroupBox1
         '
@@ -216,9 +216,9 @@ Partial Class frmSearch
     Friend WithEvents cmbConnect As System.Windows.Forms.Button
     Friend WithEvents dgvClients As System.Windows.Forms.DataGridView
     Friend WithEvents rbUser_search As System.Windows.Forms.RadioButton
-    Friend WithEvents ОПрограммеToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents СправкаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ПомошьToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ОПрограммеToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ОПрограммеToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SCCM_HelpProvider As System.Windows.Forms.HelpProvider
 
 End Class

@@ -8,7 +8,7 @@ Public Class frmSearch
         End Set
     End Property
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+    Private Sub tsmiSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles tsmiSettings.Click
 
         Dim frmSettings As New frmSettings
@@ -332,7 +332,7 @@ Public Class frmSearch
         Help.ShowHelp(Me.txtSearchValue, "file:///" + SCCM_HelpProvider.HelpNamespace)
     End Sub
 
-    Private Sub ОПрограммеToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ОПрограммеToolStripMenuItem1.Click
+    Private Sub ОПрограммеToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ОПрограммеToolStripMenuItem.Click
         Dim frmAbout As New frmAbout()
 
         frmAbout.ShowDialog(Me)

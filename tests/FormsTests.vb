@@ -57,7 +57,7 @@ Public Class FormsTests
                                  title = f.Text
                                  DirectCast(f, frmAbout).OKButton.PerformClick()
                              End Sub)
-        search.ОПрограммеToolStripMenuItem1.PerformClick()
+        search.ОПрограммеToolStripMenuItem.PerformClick()
         search.Close()
 
         Assert.That(title, [Is].EqualTo("О программе"))
