@@ -34,7 +34,7 @@ Partial Class frmSearch
         Me.rbPC_user_search = New System.Windows.Forms.RadioButton()
         Me.txtSearchValue = New System.Windows.Forms.TextBox()
         Me.dgvClients = New System.Windows.Forms.DataGridView()
-        Me.cmbConnect = New System.Windows.Forms.Button()
+        Me.cmdConnect = New System.Windows.Forms.Button()
         Me.cmdSearch = New System.Windows.Forms.Button()
         Me.SCCM_HelpProvider = New System.Windows.Forms.HelpProvider()
         Me.FrmSearchBindingSource = New System.Windows.Forms.BindingSource(Me.components)
@@ -142,18 +142,18 @@ Partial Class frmSearch
         Me.dgvClients.Size = New System.Drawing.Size(326, 173)
         Me.dgvClients.TabIndex = 3
         '
-        'cmbConnect
+        'cmdConnect
         '
-        Me.cmbConnect.Anchor = System.Windows.Forms.AnchorStyles.Top
-        Me.cmbConnect.Image = My.Resources.Resources.computers
-        Me.cmbConnect.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmbConnect.Location = New System.Drawing.Point(177, 108)
-        Me.cmbConnect.Name = "cmbConnect"
-        Me.cmbConnect.Size = New System.Drawing.Size(97, 23)
-        Me.cmbConnect.TabIndex = 4
-        Me.cmbConnect.Text = "Соединение"
-        Me.cmbConnect.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.cmbConnect.UseVisualStyleBackColor = True
+        Me.cmdConnect.Anchor = System.Windows.Forms.AnchorStyles.Top
+        Me.cmdConnect.Image = My.Resources.Resources.computers
+        Me.cmdConnect.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.cmdConnect.Location = New System.Drawing.Point(177, 108)
+        Me.cmdConnect.Name = "cmdConnect"
+        Me.cmdConnect.Size = New System.Drawing.Size(97, 23)
+        Me.cmdConnect.TabIndex = 4
+        Me.cmdConnect.Text = "Соединение"
+        Me.cmdConnect.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.cmdConnect.UseVisualStyleBackColor = True
         '
         'cmdSearch
         '
@@ -182,7 +182,7 @@ Partial Class frmSearch
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(347, 322)
         Me.Controls.Add(Me.dgvClients)
-        Me.Controls.Add(Me.cmbConnect)
+        Me.Controls.Add(Me.cmdConnect)
         Me.Controls.Add(Me.cmdSearch)
         Me.Controls.Add(Me.txtSearchValue)
         Me.Controls.Add(Me.GroupBox1)
@@ -213,7 +213,7 @@ Partial Class frmSearch
     Private WithEvents FrmSearchBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents txtSearchValue As System.Windows.Forms.TextBox
     Friend WithEvents cmdSearch As System.Windows.Forms.Button
-    Friend WithEvents cmbConnect As System.Windows.Forms.Button
+    Friend WithEvents cmdConnect As System.Windows.Forms.Button
     Friend WithEvents dgvClients As System.Windows.Forms.DataGridView
     Friend WithEvents rbUser_search As System.Windows.Forms.RadioButton
     Friend WithEvents СправкаToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

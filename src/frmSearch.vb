@@ -306,7 +306,7 @@ Public Class frmSearch
 
     End Sub
 
-    Private Sub cmbConnect_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmbConnect.Click
+    Private Sub cmdConnect_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdConnect.Click
         If Not dgvClients.CurrentCell Is Nothing Then
 
             If dgvClients.CurrentCell.RowIndex >= 0 Then

@@ -25,7 +25,7 @@ Public Class RemoteControlTests
     Public Sub ConnectButtonLaunchesTheSelectedComputer()
         Dim form = SearchTests.Search(True, "pc-acc")
         form.dgvClients.CurrentCell = form.dgvClients.Rows(1).Cells(0)
-        form.cmbConnect.PerformClick()
+        form.cmdConnect.PerformClick()
         form.Close()
         Assert.That(Launches(), [Is].EqualTo({"PC-ACC-02 \\localhost\"}))
     End Sub
@@ -59,7 +59,7 @@ Public Class RemoteControlTests
                                        box.Close()
                                    End Sub)
         Dim form = SearchTests.Search(True, "PC-IT")
-        form.cmbConnect.PerformClick()
+        form.cmdConnect.PerformClick()
         form.Close()
         Assert.That(message, Does.Contain("не верно указан путь к утилите удаленного управления"))
     End Sub
