@@ -32,28 +32,28 @@ Public Class frmSearch
     Private Sub SearchClients()
         Dim cmd As SqlClient.SqlCommand
         Dim conn As New SqlClient.SqlConnection
-        Dim strConnStr As New SqlClient.SqlConnectionStringBuilder
+        Dim connStrBuilder As New SqlClient.SqlConnectionStringBuilder
         Dim SDR As SqlClient.SqlDataReader
         Dim strQuery As String
         Dim strState As String
 
-        With strConnStr
+        With connStrBuilder
             .ConnectionString = "Data Source=" + My.Settings.SCCMServerName + ";Initial Catalog=" + My.Settings.SCCM_DataBase + ";"
 
         End With
 
         If My.Settings.SSCM_IsWinLogin Then
-            strConnStr("Trusted_connection") = True
+            connStrBuilder("Trusted_connection") = True
         Else
-            strConnStr.Password = My.Settings.SCCM_Pwd
-            strConnStr("user") = My.Settings.SCCM_User
-            strConnStr.PersistSecurityInfo = True
+            connStrBuilder.Password = My.Settings.SCCM_Pwd
+            connStrBuilder("user") = My.Settings.SCCM_User
+            connStrBuilder.PersistSecurityInfo = True
         End If
 
         Try
             strState = "Создание соединения"
 
-            conn.ConnectionString = strConnStr.ConnectionString
+            conn.ConnectionString = connStrBuilder.ConnectionString
             conn.Open()
             ' The #LIKE# and #NLIKE# markers become the @SearchValue and @NSearchValue
             ' comparisons. SearchType "PC" searches the computer name. Any other value, including
@@ -159,16 +159,16 @@ Public Class frmSearch
 
         ' Добавьте все инициализирующие действия после вызова InitializeComponent().
 
-        Dim ds As New DataTable("clients")
+        Dim dt As New DataTable("clients")
 
         ' These names must match the DataPropertyName values below and the query's output column
         ' names.
-        ds.Columns.Add("Name0")
-        ds.Columns.Add("User_Name0")
-        ds.Columns.Add("Full_User_Name0")
-        ds.Columns.Add("Last_logon")
-        ds.Columns.Add("OU_Name")
-        oDataset.Tables.Add(ds)
+        dt.Columns.Add("Name0")
+        dt.Columns.Add("User_Name0")
+        dt.Columns.Add("Full_User_Name0")
+        dt.Columns.Add("Last_logon")
+        dt.Columns.Add("OU_Name")
+        oDataset.Tables.Add(dt)
 
         oDataView = New DataView(oDataset.Tables.Item("clients"))
 
@@ -284,8 +284,8 @@ Public Class frmSearch
     End Sub
 
     Private Sub RunRC(ByVal strPC As String)
-        Dim fislRC As New System.IO.FileInfo(My.Settings.strRC_Path)
-        If fislRC.Exists Then
+        Dim fiRC As New System.IO.FileInfo(My.Settings.strRC_Path)
+        If fiRC.Exists Then
             Try
                 ' Arguments passed: the computer name, then the server as \\server\.
                 Shell(My.Settings.strRC_Path + " " + strPC + " \\" + My.Settings.SCCMServerName + "\", AppWinStyle.NormalFocus)
