@@ -278,7 +278,7 @@ Public Class frmSearch
 
     Private Sub txtSearchValue_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtSearchValue.KeyPress
 
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             SearchClients()
         End If
     End Sub
@@ -319,9 +319,7 @@ Public Class frmSearch
 
     Private Sub dgvClients_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvClients.CellDoubleClick
         If e.RowIndex >= 0 Then
-            Dim ComputerName As String = dgvClients.Rows(e.RowIndex).Cells(0).Value
-
-            RunRC(ComputerName)
+            RunRC(dgvClients.Rows(e.RowIndex).Cells(0).Value)
 
         End If
 
